@@ -231,7 +231,7 @@ Public Class PISO_CAN_vb
                 Case 1004
                     dRow(1) = "I-7565-H2"
                 Case 2000
-                    dRow(1) = "PIOS-CAN 200"
+                    dRow(1) = "PISO-CAN 200"
                 Case 2001
                     dRow(1) = "PISO-CAN 400"
                 Case 2002

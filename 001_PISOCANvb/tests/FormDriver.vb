@@ -54,6 +54,22 @@ Friend Module FormDriver
         Assert.Equal("Setting OK !", Click(form, "btOpenCAN"))
     End Sub
 
+    ''' <summary>Shows a new form, lists the ports and opens ports 0 and 1 at 125K, passing every ID.</summary>
+    Public Function ShowFormWithPortsOpen() As Form
+        Dim form = ShowForm()
+        Click(form, "btGetModule")
+        OpenPort(form, 0)
+        OpenPort(form, 1)
+        Return form
+    End Function
+
+    ''' <summary>Clicks RxMsgCount for the port and returns what the box beside it shows.</summary>
+    Public Function RxMsgCount(form As Form, port As Integer) As String
+        Pick(form, "cbVxCANPort", port)
+        Click(form, "btRxMsgCount")
+        Return Find(Of TextBox)(form, "tbRxMsgCount").Text
+    End Function
+
     ''' <summary>Sends an 11-bit frame of eight data bytes from the port.</summary>
     Public Sub SendFrom(form As Form, port As Integer, id As String)
         Pick(form, "cbVxCANPort", port)

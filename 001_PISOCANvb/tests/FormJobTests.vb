@@ -2,7 +2,13 @@
 Public Class FormJobTests
     <Fact>
     Public Sub EngineButtonsCloseActivateResetShowAndHideTheEngine()
-        Using form = ShowForm()
+        Using form = ShowFormWithPortsOpen()
+            SendFrom(form, 0, "123")
+            Click(form, "btResetEngine")
+            Assert.Equal("0", RxMsgCount(form, 1))
+            Pick(form, "cbVxCANPort", 0)
+            Assert.Equal("Setting Error !", Click(form, "btSend"))
+
             Click(form, "btCloseEngine")
             Click(form, "btGetModule")
             Assert.Equal(0, Rows(form, "dgvModuleView").Count)
@@ -10,14 +16,6 @@ Public Class FormJobTests
             Click(form, "btActiveEngine")
             Click(form, "btGetModule")
             Assert.Equal(2, Rows(form, "dgvModuleView").Count)
-            OpenPort(form, 0)
-            OpenPort(form, 1)
-            SendFrom(form, 0, "123")
-            Click(form, "btResetEngine")
-            Click(form, "btRxMsgCount")
-            Assert.Equal("0", Find(Of TextBox)(form, "tbRxMsgCount").Text)
-            Pick(form, "cbVxCANPort", 0)
-            Assert.Equal("Setting Error !", Click(form, "btSend"))
             Assert.Null(Click(form, "btShowEngine"))
             Assert.Null(Click(form, "btHideEngine"))
         End Using
@@ -58,9 +56,7 @@ Public Class FormJobTests
             Pick(form, "cbBaudRate", 5)
             OpenPort(form, 1)
             SendFrom(form, 0, "123")
-            Pick(form, "cbVxCANPort", 1)
-            Click(form, "btRxMsgCount")
-            Assert.Equal("0", Find(Of TextBox)(form, "tbRxMsgCount").Text)
+            Assert.Equal("0", RxMsgCount(form, 1))
 
             Fill(form, "tbACC2", "xy")
             Assert.Equal("Setting Error!", Click(form, "btOpenCAN"))
@@ -72,24 +68,17 @@ Public Class FormJobTests
 
     <Fact>
     Public Sub CloseCanStopsFramesReachingThePort()
-        Using form = ShowForm()
-            Click(form, "btGetModule")
-            OpenPort(form, 0)
-            OpenPort(form, 1)
+        Using form = ShowFormWithPortsOpen()
+            Pick(form, "cbVxCANPort", 1)
             Click(form, "btCloseCAN")
             SendFrom(form, 0, "123")
-            Pick(form, "cbVxCANPort", 1)
-            Click(form, "btRxMsgCount")
-            Assert.Equal("0", Find(Of TextBox)(form, "tbRxMsgCount").Text)
+            Assert.Equal("0", RxMsgCount(form, 1))
         End Using
     End Sub
 
     <Fact>
     Public Sub SendPutsTheBoxesFrameOnTheSelectedPortOrReportsTheError()
-        Using form = ShowForm()
-            Click(form, "btGetModule")
-            OpenPort(form, 0)
-            OpenPort(form, 1)
+        Using form = ShowFormWithPortsOpen()
             Pick(form, "cbMode", 1)
             Pick(form, "cbDlen", 3)
             SendFrom(form, 0, "1ABCD")
@@ -109,10 +98,7 @@ Public Class FormJobTests
 
     <Fact>
     Public Sub ReceiveAppendsEveryWaitingFrameToTheGrid()
-        Using form = ShowForm()
-            Click(form, "btGetModule")
-            OpenPort(form, 0)
-            OpenPort(form, 1)
+        Using form = ShowFormWithPortsOpen()
             SendFrom(form, 0, "1A")
             Pick(form, "cbVxCANPort", 1)
             Click(form, "btReceive")
@@ -138,15 +124,10 @@ Public Class FormJobTests
 
     <Fact>
     Public Sub RxMsgCountShowsTheWaitingFrames()
-        Using form = ShowForm()
-            Click(form, "btGetModule")
-            OpenPort(form, 0)
-            OpenPort(form, 1)
+        Using form = ShowFormWithPortsOpen()
             SendFrom(form, 0, "1")
             SendFrom(form, 0, "2")
-            Pick(form, "cbVxCANPort", 1)
-            Click(form, "btRxMsgCount")
-            Assert.Equal("2", Find(Of TextBox)(form, "tbRxMsgCount").Text)
+            Assert.Equal("2", RxMsgCount(form, 1))
         End Using
     End Sub
 End Class

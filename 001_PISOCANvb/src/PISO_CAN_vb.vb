@@ -38,6 +38,7 @@ Public Class PISO_CAN_vb
 
     Private Sub btCloseCAN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCloseCAN.Click
         ' A port must be selected first. The list is empty until Get Module fills it.
+        If cbVxCANPort.SelectedIndex < 0 Then Exit Sub
         VxCAN_CloseCAN(CByte(cbVxCANPort.SelectedIndex))
     End Sub
 
@@ -51,6 +52,7 @@ Public Class PISO_CAN_vb
 
     Private Sub btRxMsgCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRxMsgCount.Click
         Dim wTotalRxMsgCount As UInt16
+        If cbVxCANPort.SelectedIndex < 0 Then Exit Sub
         VxCAN_RxMsgCount(CByte(cbVxCANPort.SelectedIndex), wTotalRxMsgCount)
         tbRxMsgCount.Text = wTotalRxMsgCount.ToString
     End Sub
@@ -318,9 +320,8 @@ Public Class PISO_CAN_vb
         Dim tbData() As TextBox = {tbD0, tbD1, tbD2, tbD3, tbD4, tbD5, tbD6, tbD7}
         Dim ID As UInt32
         Try
-            For i = 0 To 7
-                ' All eight boxes are parsed whatever Dlen says, so any empty data box fails the
-                ' whole send.
+            ' Only the first Dlen boxes are parsed; the bytes after them stay 0.
+            For i = 0 To cbDlen.SelectedIndex - 1
                 sData(i) = Convert.ToByte(tbData(i).Text.ToUpper, 16)
             Next i
             ID = Convert.ToUInt32(tbID.Text.ToUpper, 16)
@@ -346,6 +347,7 @@ Public Class PISO_CAN_vb
 
         ' The buffer is reused for every message.
         Dim sData() As Byte = {0, 0, 0, 0, 0, 0, 0, 0}
+        If cbVxCANPort.SelectedIndex < 0 Then Exit Sub
         result = VxCAN_RxMsgCount(CByte(cbVxCANPort.SelectedIndex), wTotalRxMsgCount)
 
         ' The count is read once, and each VxCAN_Receive takes one message. Messages that arrive

@@ -69,6 +69,8 @@ Public Class FormJobTests
     <Fact>
     Public Sub CloseCanStopsFramesReachingThePort()
         Using form = ShowFormWithPortsOpen()
+            Click(form, "btGetModule")
+            Assert.Null(Click(form, "btCloseCAN"))
             Pick(form, "cbVxCANPort", 1)
             Click(form, "btCloseCAN")
             SendFrom(form, 0, "123")
@@ -91,7 +93,7 @@ Public Class FormJobTests
             Pick(form, "cbMode", 0)
             Fill(form, "tbID", "800")
             Assert.Equal("Setting Error !", Click(form, "btSend"))
-            Fill(form, "tbID", "7FF", "tbD7", "")
+            Fill(form, "tbID", "7FF", "tbD2", "")
             Assert.Equal("Setting Error!", Click(form, "btSend"))
         End Using
     End Sub
@@ -119,6 +121,8 @@ Public Class FormJobTests
                 Assert.InRange(CULng(frame(13)), 0UL, 60000UL)
                 Assert.Equal("1", frame(14))
             Next
+            Click(form, "btGetModule")
+            Assert.Null(Click(form, "btReceive"))
         End Using
     End Sub
 
@@ -127,6 +131,8 @@ Public Class FormJobTests
         Using form = ShowFormWithPortsOpen()
             SendFrom(form, 0, "1")
             SendFrom(form, 0, "2")
+            Click(form, "btGetModule")
+            Assert.Null(Click(form, "btRxMsgCount"))
             Assert.Equal("2", RxMsgCount(form, 1))
         End Using
     End Sub

@@ -8,7 +8,7 @@ Public Class PISO_CAN_vb
     Private m_list
     Private r_list
     Private dRow
-    Private Sub btActiveEngine_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btActiveEngine.Click
+    Private Sub btActiveEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btActiveEngine.Click
         VxCAN_ActiveEngine()
     End Sub
 
@@ -63,7 +63,7 @@ Public Class PISO_CAN_vb
         Me.Close()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PISO_CAN_vb_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call InitialState()
     End Sub
 

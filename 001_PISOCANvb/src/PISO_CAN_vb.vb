@@ -209,7 +209,7 @@ Public Class PISO_CAN_vb
 
     Public Sub ShowModuleView(ByVal TotalCANPort As Byte, ByVal ModuleNameList() As UInt32, ByVal ModuleIDList() As UInt32, ByVal LocalPortIDList() As Byte)
         Dim i As Integer
-        Dim sing1, sign2, sign3, sign4, ModuleID As String
+        Dim sign1, sign2, sign3, sign4, ModuleID As String
         cbVxCANPort.Items.Clear()
         m_list.Clear()
         ' TotalCANPort - 1 is an Integer, so zero ports gives -1 and the loop does not run,
@@ -253,11 +253,11 @@ Public Class PISO_CAN_vb
             If ModuleNameList(i) = 1000 Then
                 ' decode Module ID to IP address
                 ModuleID = Convert.ToString(ModuleIDList(i), 16).PadLeft(8, "0"c)
-                sing1 = Convert.ToString(Convert.ToUInt32(ModuleID.Substring(0, 2), 16), 10)
+                sign1 = Convert.ToString(Convert.ToUInt32(ModuleID.Substring(0, 2), 16), 10)
                 sign2 = Convert.ToString(Convert.ToUInt32(ModuleID.Substring(2, 2), 16), 10)
                 sign3 = Convert.ToString(Convert.ToUInt32(ModuleID.Substring(4, 2), 16), 10)
                 sign4 = Convert.ToString(Convert.ToUInt32(ModuleID.Substring(6, 2), 16), 10)
-                dRow(2) = sing1 & "." & sign2 & "." & sign3 & "." & sign4
+                dRow(2) = sign1 & "." & sign2 & "." & sign3 & "." & sign4
             Else
                 dRow(2) = ModuleIDList(i)
             End If

@@ -214,7 +214,7 @@ Public Class PISO_CAN_vb
         m_list.Clear()
         ' TotalCANPort - 1 is an Integer, so zero ports gives -1 and the loop does not run,
         ' leaving both lists empty.
-        For i = 0 To CInt(TotalCANPort - 1)
+        For i = 0 To TotalCANPort - 1
             ' The item is the port number at its own index, so SelectedIndex elsewhere equals the
             ' port number.
             cbVxCANPort.Items.Add(i)
@@ -343,12 +343,11 @@ Public Class PISO_CAN_vb
         Dim dwID As UInt32
         Dim bMode, bRTR, bLen As Byte
         Dim sdwTimeStamps As UInt64
-        Dim result, wRxMsgNO As UInt32
 
         ' The buffer is reused for every message.
         Dim sData() As Byte = {0, 0, 0, 0, 0, 0, 0, 0}
         If cbVxCANPort.SelectedIndex < 0 Then Exit Sub
-        result = VxCAN_RxMsgCount(CByte(cbVxCANPort.SelectedIndex), wTotalRxMsgCount)
+        VxCAN_RxMsgCount(CByte(cbVxCANPort.SelectedIndex), wTotalRxMsgCount)
 
         ' The count is read once, and each VxCAN_Receive takes one message. Messages that arrive
         ' during the loop wait for the next click.
@@ -356,8 +355,7 @@ Public Class PISO_CAN_vb
             VxCAN_Receive(CByte(cbVxCANPort.SelectedIndex), dwID, bMode, bRTR, bLen, sData, sdwTimeStamps)
             dRow = r_list.NewRow()
             ' Numbering continues from the rows already in the table, starting at 0.
-            wRxMsgNO = Convert.ToUInt32(r_list.Rows.Count)
-            dRow(0) = wRxMsgNO.ToString
+            dRow(0) = r_list.Rows.Count.ToString
 
             If bMode = 1 Then
                 dRow(1) = "29-bit ID"
@@ -381,7 +379,6 @@ Public Class PISO_CAN_vb
             dRow(13) = Convert.ToUInt64(sdwTimeStamps / 10000)
             dRow(14) = cbVxCANPort.SelectedIndex.ToString
             r_list.Rows.Add(dRow)
-            wRxMsgNO += 1
             wTotalRxMsgCount -= 1
         Loop
         dgvReceiveView.DataSource = New DataView(r_list)
